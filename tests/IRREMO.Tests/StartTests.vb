@@ -9,13 +9,13 @@ Public Class StartTests
         End Using
     End Sub
 
-    ' Opens 設定, checks the port it shows, and chooses another (-1 to cancel).
-    Private Shared Sub Setting(ByVal app As App, ByVal shown As String, ByVal choice As Integer)
+    ' Opens 設定, checks the port it shows, chooses another and presses OK or Cancel.
+    Private Shared Sub Setting(ByVal app As App, ByVal shown As String, ByVal choice As Integer, Optional ByVal ok As Boolean = True)
         app.Click(app.Main.mnuToolSet)
         Dim dialog = app.Dialog(Of IRREMO_VB.IRRemoSet)()
         Assert.Equal(shown, dialog.Invoke(New Func(Of String)(Function() dialog.ComboBox1.Text)))
-        If choice >= 0 Then dialog.Invoke(New Action(Sub() dialog.ComboBox1.SelectedIndex = choice))
-        App.Press(If(choice < 0, dialog.Button2, dialog.Button1))
+        dialog.Invoke(New Action(Sub() dialog.ComboBox1.SelectedIndex = choice))
+        App.Press(If(ok, dialog.Button1, dialog.Button2))
     End Sub
 
     <Fact>
@@ -27,7 +27,8 @@ Public Class StartTests
         End Using
         Using app As New App()
             Setting(app, "COM5", 6)
-            Setting(app, "COM7", -1)
+            Setting(app, "COM7", 9, False)
+            Setting(app, "COM7", 9, False)
             Assert.Equal("6", File.ReadAllLines(App.DatFile)(0))
         End Using
     End Sub
