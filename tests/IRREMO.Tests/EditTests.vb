@@ -12,8 +12,8 @@ Public Class EditTests
             Assert.Equal("1", app.Get(Function() f.CommentLabel1.Text))
             app.Click(f.Button2)
             Assert.Equal("21", app.Get(Function() f.CommentLabel1.Text))
-            Assert.Equal("TV POWER        ", app.Get(Function() f.EditData_buf.Skip(64).Take(16).Select(Function(b) ChrW(b))).ToArray())
-            Assert.Equal("LAST", app.Get(Function() Chr(f.EditData_buf(64 + 99 * 16)) & Chr(f.EditData_buf(65 + 99 * 16)) & Chr(f.EditData_buf(66 + 99 * 16)) & Chr(f.EditData_buf(67 + 99 * 16))))
+            Assert.Equal("TV POWER        ", app.Get(Function() FileTests.Ascii(f.EditData_buf, 64, 16)))
+            Assert.Equal("LAST            ", app.Get(Function() FileTests.Ascii(f.EditData_buf, 64 + 99 * 16, 16)))
         End Using
     End Sub
 
