@@ -1024,6 +1024,13 @@ Public Class Form1
         ' ending the handler.
         On Error Resume Next
 
+        ' The port raises this event on a thread of its own, so the handler is run again on the
+        ' form's thread, where the controls are and where Timer1 reads the same flags.
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New System.IO.Ports.SerialDataReceivedEventHandler(AddressOf SerialPort1_DataReceived), sender, e)
+            Exit Sub
+        End If
+
         ' Blocks are only accepted until the expected count is reached. After that, incoming bytes
         ' are checked as the 16-byte completion answer instead.
         If ER_CompleteWait = False And AR_CompleteWait = False Then

@@ -1,8 +1,18 @@
 ' Connecting and the four transfers, with the serial stand-in and its unit behind SerialPort1.
 Public Class SerialTests
+    Implements IDisposable
 
     ' The unit's memory on COM1, the port that an IRREMO.dat of "0" sets.
     Private Shared ReadOnly Unit As String = Path.Combine(App.Folder, "COM1.bin")
+
+    ' As .NET does under a debugger, a control touched from another thread than its own throws.
+    Public Sub New()
+        Control.CheckForIllegalCrossThreadCalls = True
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Control.CheckForIllegalCrossThreadCalls = False
+    End Sub
 
     Private Shared Function Connected(Optional ByVal memory As Byte() = Nothing) As App
         File.WriteAllBytes(Unit, If(memory, New Byte(27263) {}))
