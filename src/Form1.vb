@@ -444,7 +444,7 @@ Public Class Form1
                 Exit Sub
             End If
 
-            Using brOpen As New BinaryReader([File].Open(OpenFileDialog1.FileName, FileMode.Open))
+            Using brOpen As New BinaryReader([File].Open(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read))
                 Try
                     If Buf_AllData = True Then
                         brOpen.Read(AllData_buf, 0, 27264)
@@ -665,7 +665,7 @@ Public Class Form1
                 Exit Sub
             End If
 
-            Using brOpen As New BinaryReader([File].Open(OpenFileDialog1.FileName, FileMode.Open))
+            Using brOpen As New BinaryReader([File].Open(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read))
                 Try
                     If ImportType = True Then
                         ' A separate buffer is used so that the import file's pulse data does not

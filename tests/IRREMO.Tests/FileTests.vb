@@ -29,6 +29,20 @@ Public Class FileTests
         Return p
     End Function
 
+    ' Hands act a file beside the program that is marked read-only; chattr +i makes it read-only for
+    ' root too.
+    Public Shared Sub WithReadOnly(ByVal name As String, ByVal bytes As Byte(), ByVal act As Action(Of String))
+        Dim p As String = Save(name, bytes)
+        File.SetAttributes(p, FileAttributes.ReadOnly)
+        Process.Start("chattr", "+i " & p).WaitForExit()
+        Try
+            act(p)
+        Finally
+            Process.Start("chattr", "-i " & p).WaitForExit()
+            File.SetAttributes(p, FileAttributes.Normal)
+        End Try
+    End Sub
+
     ' 開く, and waits for the file's name in the title.
     Public Shared Sub Open(ByVal app As App, ByVal p As String)
         app.ChooseFile(app.Main.mnuFileOpen, app.Main.OpenFileDialog1, p)
@@ -45,7 +59,7 @@ Public Class FileTests
             Assert.Equal("TV POWER        ", app.Get(Function() f.TextBox1.Text))
             Assert.True(app.Get(Function() f.mnuToolPulseView.Enabled))
 
-            Open(app, Save("edit.ird", Data(False, 9)))
+            WithReadOnly("edit.ird", Data(False, 9), Sub(p) Open(app, p))
             Assert.Equal("IRREMO : edit.ird(パルスデータなし)", app.Get(Function() f.Text))
             Assert.Equal("9", app.Get(Function() f.MaskedTextBox1.Text.Trim()))
             Assert.False(app.Get(Function() f.mnuToolPulseView.Enabled))
@@ -106,7 +120,7 @@ Public Class FileTests
         Using app As New App()
             Dim f = app.Main
             Open(app, p)
-            app.ChooseFile(f.mnuFileImport, f.OpenFileDialog1, Save("edit.ird", Data(False, 33)))
+            WithReadOnly("edit.ird", Data(False, 33), Sub(e) app.ChooseFile(f.mnuFileImport, f.OpenFileDialog1, e))
             Assert.Equal("33", app.Eventually(Function() If(f.MaskedTextBox1.Text.Trim() = "33", "33", Nothing)))
             app.Click(f.mnuFileSave)
             app.Eventually(Function() f.EditData_buf_org(0) = 33)
