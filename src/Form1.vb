@@ -500,7 +500,17 @@ Public Class Form1
             Exit Sub
         End If
 
-        Using bw As New BinaryWriter([File].Open(currentFileName, FileMode.Create))
+        ' A file that cannot be written, such as one marked read-only, is left as it is and the
+        ' edits stay unsaved.
+        Dim fsSave As FileStream
+        Try
+            fsSave = [File].Open(currentFileName, FileMode.Create)
+        Catch ex As Exception
+            MessageBox.Show("ファイルが保存できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End Try
+
+        Using bw As New BinaryWriter(fsSave)
             Try
                 ' FileSave_WriteSub has already copied the edit bytes into AllData_buf at 25600,
                 ' so the snapshot is taken from there.
@@ -562,7 +572,15 @@ Public Class Form1
                 Exit Sub
             End If
 
-            Using bw As New BinaryWriter([File].Open(SaveFileDialog1.FileName, FileMode.Create))
+            Dim fsSave As FileStream
+            Try
+                fsSave = [File].Open(SaveFileDialog1.FileName, FileMode.Create)
+            Catch ex As Exception
+                MessageBox.Show("ファイルが保存できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End Try
+
+            Using bw As New BinaryWriter(fsSave)
                 Try
                     If Buf_AllData = True Then
                         bw.Write(AllData_buf)

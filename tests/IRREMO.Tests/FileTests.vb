@@ -84,6 +84,17 @@ Public Class FileTests
                    End Sub)
             app.Click(f.mnuFileSave)
             app.Eventually(Function() f.EditData_buf_org(1) = 12)
+
+            ' A file marked read-only opens, is not written, and the edits stay.
+            WithReadOnly("locked.ird", Data(False), Sub(locked)
+                                                        Open(app, locked)
+                                                        app.Do(Sub() f.TextBox3.Text = "MUTE")
+                                                        app.Click(f.mnuFileSave)
+                                                        Dim box = app.Message()
+                                                        Assert.Equal("ファイルが保存できません。", App.Text(box))
+                                                        App.Answer(box, DialogResult.OK)
+                                                        Assert.Equal("MUTE", app.Get(Function() f.TextBox3.Text.Trim()))
+                                                    End Sub)
         End Using
         Dim saved As Byte() = File.ReadAllBytes(p)
         Assert.Equal(27265, saved.Length)
