@@ -66,6 +66,7 @@ Public Class Form1
         Catch ex As Exception
             MessageBox.Show("DATAファイルが作成できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me.Close()
+            Exit Sub
         End Try
         Dim sr As New StreamReader(datPath, System.Text.Encoding.GetEncoding("shift-jis"))
         Dim i As Integer
