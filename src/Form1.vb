@@ -961,6 +961,13 @@ Public Class Form1
                 Timer1.Enabled = False
                 EW_ReadyWait = False
                 AW_ReadyWait = False
+                ' A send still waiting for the ready answer ends here, and the user is told.
+                If EW_Select = True Or AW_Select = True Then
+                    EW_Select = False
+                    AW_Select = False
+                    ReceiveSendMenuNoSelect()
+                    MessageBox.Show("通信エラー", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             End If
         End If
 
