@@ -174,12 +174,15 @@ Public Class IRRemoPulseView
             End If
         Next
 
+        ' One font serves all the labels and is disposed after them.
+        Dim labelFont As New Font("MS UI Gothic", 9)
         For No As Integer = 0 To 21
             Dim tm As Integer
             tm = No * 10
             ' Labels are placed every 10 ms, on the same x as the long ticks.
-            g.DrawString(tm.ToString & "mS", New Font("MS UI Gothic", 9), Brushes.Blue, tm * 19.084, 0)
+            g.DrawString(tm.ToString & "mS", labelFont, Brushes.Blue, tm * 19.084, 0)
         Next
+        labelFont.Dispose()
 
         chkBit = 1
         For RetuNo = 0 To 9
