@@ -1037,7 +1037,6 @@ Public Class Form1
         Dim i As Integer
         Dim Parcent As Integer
         Dim InReadyVal As Integer
-        Dim InReadyBuf(16) As Byte
         Dim CompareReadyBuf(16) As Byte
         Dim CompareResult As Boolean
         Dim rxDataLen As Integer
@@ -1112,29 +1111,29 @@ Public Class Form1
             If rxDataLen = 16 Then
                 SerialPort1.Read(ReadyAnswer_buf, 0, 16)
                 If EW_ReadyWait = True Then
-                    InReadyBuf(0) = &H45    ' E
+                    CompareReadyBuf(0) = &H45    ' E
                 End If
                 If AW_ReadyWait = True Then
-                    InReadyBuf(0) = &H41    ' A
+                    CompareReadyBuf(0) = &H41    ' A
                 End If
-                InReadyBuf(1) = &H57        ' W
-                InReadyBuf(2) = &H52        ' R
-                InReadyBuf(3) = &H5F        ' _
-                InReadyBuf(4) = &H43        ' C
-                InReadyBuf(5) = &H4D        ' M
-                InReadyBuf(6) = &H44        ' D
-                InReadyBuf(7) = &H5F        ' _
-                InReadyBuf(8) = &H52        ' R
-                InReadyBuf(9) = &H45        ' E
-                InReadyBuf(10) = &H41       ' A
-                InReadyBuf(11) = &H44       ' D
-                InReadyBuf(12) = &H59       ' Y
-                InReadyBuf(13) = &H5F       ' _
-                InReadyBuf(14) = &H4F       ' O
-                InReadyBuf(15) = &H4B       ' K
+                CompareReadyBuf(1) = &H57        ' W
+                CompareReadyBuf(2) = &H52        ' R
+                CompareReadyBuf(3) = &H5F        ' _
+                CompareReadyBuf(4) = &H43        ' C
+                CompareReadyBuf(5) = &H4D        ' M
+                CompareReadyBuf(6) = &H44        ' D
+                CompareReadyBuf(7) = &H5F        ' _
+                CompareReadyBuf(8) = &H52        ' R
+                CompareReadyBuf(9) = &H45        ' E
+                CompareReadyBuf(10) = &H41       ' A
+                CompareReadyBuf(11) = &H44       ' D
+                CompareReadyBuf(12) = &H59       ' Y
+                CompareReadyBuf(13) = &H5F       ' _
+                CompareReadyBuf(14) = &H4F       ' O
+                CompareReadyBuf(15) = &H4B       ' K
                 CompareResult = False
                 For i = 0 To 15
-                    If ReadyAnswer_buf(i) <> InReadyBuf(i) Then
+                    If ReadyAnswer_buf(i) <> CompareReadyBuf(i) Then
                         CompareResult = True
                     End If
                 Next i
