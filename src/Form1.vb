@@ -387,7 +387,7 @@ Public Class Form1
         Dim Result As DialogResult
         Dim ComparedFlag As Boolean
         Dim i As Integer
-        Dim compareVal As Integer
+        Dim AdrNo As Integer
         Dim FileSizeVal As Integer
         Dim FileSizeString As String
         FileSizeString = ""
@@ -451,11 +451,11 @@ Public Class Form1
                         brOpen.Read(AllData_buf, 0, 27264)
                         ' In a full file, the edit data starts at byte 25600, after the 1600
                         ' pulse-data blocks.
-                        compareVal = 25600
+                        AdrNo = 25600
                         For i = 0 To 1663
-                            EditData_buf(i) = AllData_buf(compareVal)
-                            EditData_buf_org(i) = AllData_buf(compareVal)
-                            compareVal = compareVal + 1
+                            EditData_buf(i) = AllData_buf(AdrNo)
+                            EditData_buf_org(i) = AllData_buf(AdrNo)
+                            AdrNo = AdrNo + 1
                         Next i
                     Else
                         brOpen.Read(EditData_buf, 0, 1664)
@@ -482,7 +482,7 @@ Public Class Form1
     Private Sub FileSave()
 
         Dim i As Integer
-        Dim compareVal As Integer
+        Dim AdrNo As Integer
         Dim FileSizeString As String
         FileSizeString = ""
 
@@ -517,10 +517,10 @@ Public Class Form1
                 ' so the snapshot is taken from there.
                 If Buf_AllData = True Then
                     bw.Write(AllData_buf)
-                    compareVal = 25600
+                    AdrNo = 25600
                     For i = 0 To 1663
-                        EditData_buf_org(i) = AllData_buf(compareVal)
-                        compareVal = compareVal + 1
+                        EditData_buf_org(i) = AllData_buf(AdrNo)
+                        AdrNo = AdrNo + 1
                     Next i
                     FileSizeString = "(パルスデータあり)"
                 Else
@@ -542,7 +542,7 @@ Public Class Form1
 
         Dim Result As DialogResult
         Dim i As Integer
-        Dim compareVal As Integer
+        Dim AdrNo As Integer
         Dim FileSizeString As String
         FileSizeString = ""
 
@@ -585,10 +585,10 @@ Public Class Form1
                 Try
                     If Buf_AllData = True Then
                         bw.Write(AllData_buf)
-                        compareVal = 25600
+                        AdrNo = 25600
                         For i = 0 To 1663
-                            EditData_buf_org(i) = AllData_buf(compareVal)
-                            compareVal = compareVal + 1
+                            EditData_buf_org(i) = AllData_buf(AdrNo)
+                            AdrNo = AdrNo + 1
                         Next i
                         FileSizeString = "(パルスデータあり)"
                     Else
@@ -616,17 +616,17 @@ Public Class Form1
     Private Sub FileSave_WriteSub()
 
         Dim i As Integer
-        Dim compareVal As Integer
+        Dim AdrNo As Integer
 
         ' The visible page goes into EditData_buf. In a full document it is then mirrored into
         ' AllData_buf at 25600, so saves and AllDataSend carry the latest edits.
         PresentPageData_save()
 
         If Buf_AllData = True Then
-            compareVal = 25600
+            AdrNo = 25600
             For i = 0 To 1663
-                AllData_buf(compareVal) = EditData_buf(i)
-                compareVal = compareVal + 1
+                AllData_buf(AdrNo) = EditData_buf(i)
+                AdrNo = AdrNo + 1
             Next i
         End If
 
@@ -637,7 +637,7 @@ Public Class Form1
         Dim Result As DialogResult
         Dim ComparedFlag As Boolean
         Dim i As Integer
-        Dim compareVal As Integer
+        Dim AdrNo As Integer
         Dim FileSizeVal As Integer
         Dim ImportBuf(27264) As Byte
         Dim ImportType As Boolean
@@ -690,14 +690,14 @@ Public Class Form1
                         ' A separate buffer is used so that the import file's pulse data does not
                         ' replace the pulse data already in AllData_buf.
                         brOpen.Read(ImportBuf, 0, 27264)
-                        compareVal = 25600
+                        AdrNo = 25600
                         For i = 0 To 1663
-                            EditData_buf(i) = ImportBuf(compareVal)
+                            EditData_buf(i) = ImportBuf(AdrNo)
                             ' The snapshot is set to the imported bytes, so the import alone does
                             ' not trigger the unsaved-changes prompt. AllData_buf at 25600 takes
                             ' these bytes at the next FileSave_WriteSub.
-                            EditData_buf_org(i) = ImportBuf(compareVal)
-                            compareVal = compareVal + 1
+                            EditData_buf_org(i) = ImportBuf(AdrNo)
+                            AdrNo = AdrNo + 1
                         Next i
                     Else
                         brOpen.Read(EditData_buf, 0, 1664)
@@ -979,16 +979,16 @@ Public Class Form1
 
                 ' This is the byte offset of the block to send. Block 103 covers bytes 1648-1663
                 ' and block 1703 covers 27248-27263.
-                Dim compareVal = WR_Count * 16
+                Dim AdrNo = WR_Count * 16
 
                 If EW_Select = True Then
                     For i = 0 To 15
-                        WR_buf(i) = EditData_buf(i + compareVal)
+                        WR_buf(i) = EditData_buf(i + AdrNo)
                     Next i
                 End If
                 If AW_Select = True Then
                     For i = 0 To 15
-                        WR_buf(i) = AllData_buf(i + compareVal)
+                        WR_buf(i) = AllData_buf(i + AdrNo)
                     Next i
                 End If
 
@@ -1036,13 +1036,13 @@ Public Class Form1
 
         Dim i As Integer
         Dim Parcent As Integer
-        Dim InReadyVal As Integer
+        Dim rxAdrNo As Integer
         Dim CompareReadyBuf(16) As Byte
         Dim CompareResult As Boolean
         Dim rxDataLen As Integer
         Dim rxDataNumber As Integer
-        Dim compareVal As Integer
-        Dim compareVal2 As Integer
+        Dim AdrNo As Integer
+        Dim AdrNo2 As Integer
         Dim CompareCompleteBuf(16) As Byte
 
         ' Any error in this handler, such as a failed read, skips to the next statement instead of
@@ -1068,25 +1068,25 @@ Public Class Form1
                     ER_Count = ER_Count + 1
                     ' The block number is turned into a byte offset. Block 1 lands at 0 and block
                     ' 104 at 1648.
-                    InReadyVal = (ER_Count - 1) * 16
+                    rxAdrNo = (ER_Count - 1) * 16
                     If AR_Select = True Then
-                        SerialPort1.Read(AllData_buf, InReadyVal, 16)
+                        SerialPort1.Read(AllData_buf, rxAdrNo, 16)
                         ' 1704 blocks fill AllData_buf. The edit region at 25600 is then copied
                         ' into EditData_buf so the form shows the received assignments and
                         ' comments.
                         If ER_Count = 1704 Then
-                            compareVal = 25600
-                            compareVal2 = 0
+                            AdrNo = 25600
+                            AdrNo2 = 0
                             Do
-                                EditData_buf(compareVal2) = AllData_buf(compareVal)
-                                compareVal = compareVal + 1
-                                compareVal2 = compareVal2 + 1
-                            Loop While compareVal2 <= 1663
+                                EditData_buf(AdrNo2) = AllData_buf(AdrNo)
+                                AdrNo = AdrNo + 1
+                                AdrNo2 = AdrNo2 + 1
+                            Loop While AdrNo2 <= 1663
                             AR_CompleteWait = True
                         End If
                     End If
                     If ER_Select = True Then
-                        SerialPort1.Read(EditData_buf, InReadyVal, 16)
+                        SerialPort1.Read(EditData_buf, rxAdrNo, 16)
                         ' 104 blocks are 1664 bytes, the whole edit area.
                         If ER_Count = 104 Then
                             ER_CompleteWait = True
@@ -1381,7 +1381,7 @@ Public Class Form1
     Private Sub PresentPageData_save()
 
         Dim i As Integer
-        Dim compareVal As Integer
+        Dim AdrNo As Integer
 
         ' TryParse writes 0 when the text is not a number in 0-255. The 999 mask allows 300, for
         ' example, which is stored as 0.
@@ -1400,7 +1400,7 @@ Public Class Form1
 
         ' Each page holds 20 comments of 16 bytes, 320 bytes, after the 64-byte header. Page 3
         ' starts at 64 + 2 * 320 = 704.
-        compareVal = (CommentPageNo - 1) * 320 + 64
+        AdrNo = (CommentPageNo - 1) * 320 + 64
         For i = 0 To 19
             Comment_Buf_Work = Comment_Buf(i)
             If i = 0 Then
@@ -1469,22 +1469,22 @@ Public Class Form1
             Try
                 ' Asc gives the character code in the system code page. A character whose code
                 ' does not fit in a byte throws on this assignment.
-                EditData_buf(compareVal + 0) = Asc(Mid(Comment_Buf_Work, 1, 1))
-                EditData_buf(compareVal + 1) = Asc(Mid(Comment_Buf_Work, 2, 1))
-                EditData_buf(compareVal + 2) = Asc(Mid(Comment_Buf_Work, 3, 1))
-                EditData_buf(compareVal + 3) = Asc(Mid(Comment_Buf_Work, 4, 1))
-                EditData_buf(compareVal + 4) = Asc(Mid(Comment_Buf_Work, 5, 1))
-                EditData_buf(compareVal + 5) = Asc(Mid(Comment_Buf_Work, 6, 1))
-                EditData_buf(compareVal + 6) = Asc(Mid(Comment_Buf_Work, 7, 1))
-                EditData_buf(compareVal + 7) = Asc(Mid(Comment_Buf_Work, 8, 1))
-                EditData_buf(compareVal + 8) = Asc(Mid(Comment_Buf_Work, 9, 1))
-                EditData_buf(compareVal + 9) = Asc(Mid(Comment_Buf_Work, 10, 1))
-                EditData_buf(compareVal + 10) = Asc(Mid(Comment_Buf_Work, 11, 1))
-                EditData_buf(compareVal + 11) = Asc(Mid(Comment_Buf_Work, 12, 1))
-                EditData_buf(compareVal + 12) = Asc(Mid(Comment_Buf_Work, 13, 1))
-                EditData_buf(compareVal + 13) = Asc(Mid(Comment_Buf_Work, 14, 1))
-                EditData_buf(compareVal + 14) = Asc(Mid(Comment_Buf_Work, 15, 1))
-                EditData_buf(compareVal + 15) = Asc(Mid(Comment_Buf_Work, 16, 1))
+                EditData_buf(AdrNo + 0) = Asc(Mid(Comment_Buf_Work, 1, 1))
+                EditData_buf(AdrNo + 1) = Asc(Mid(Comment_Buf_Work, 2, 1))
+                EditData_buf(AdrNo + 2) = Asc(Mid(Comment_Buf_Work, 3, 1))
+                EditData_buf(AdrNo + 3) = Asc(Mid(Comment_Buf_Work, 4, 1))
+                EditData_buf(AdrNo + 4) = Asc(Mid(Comment_Buf_Work, 5, 1))
+                EditData_buf(AdrNo + 5) = Asc(Mid(Comment_Buf_Work, 6, 1))
+                EditData_buf(AdrNo + 6) = Asc(Mid(Comment_Buf_Work, 7, 1))
+                EditData_buf(AdrNo + 7) = Asc(Mid(Comment_Buf_Work, 8, 1))
+                EditData_buf(AdrNo + 8) = Asc(Mid(Comment_Buf_Work, 9, 1))
+                EditData_buf(AdrNo + 9) = Asc(Mid(Comment_Buf_Work, 10, 1))
+                EditData_buf(AdrNo + 10) = Asc(Mid(Comment_Buf_Work, 11, 1))
+                EditData_buf(AdrNo + 11) = Asc(Mid(Comment_Buf_Work, 12, 1))
+                EditData_buf(AdrNo + 12) = Asc(Mid(Comment_Buf_Work, 13, 1))
+                EditData_buf(AdrNo + 13) = Asc(Mid(Comment_Buf_Work, 14, 1))
+                EditData_buf(AdrNo + 14) = Asc(Mid(Comment_Buf_Work, 15, 1))
+                EditData_buf(AdrNo + 15) = Asc(Mid(Comment_Buf_Work, 16, 1))
             Catch ex As Exception
                 ' The loop stops at the failing comment. Comments before it on this page are
                 ' already stored in EditData_buf and the rest are not. PageDataSaveError tells
@@ -1493,7 +1493,7 @@ Public Class Form1
                 PageDataSaveError = True
                 Exit For
             End Try
-            compareVal = compareVal + 16
+            AdrNo = AdrNo + 16
         Next
 
     End Sub
@@ -1501,7 +1501,7 @@ Public Class Form1
     Private Sub PresentPageData_read()
 
         Dim i As Integer
-        Dim compareVal As Integer
+        Dim AdrNo As Integer
 
         MaskedTextBox1.Text = EditData_buf(0).ToString
         MaskedTextBox2.Text = EditData_buf(1).ToString
@@ -1518,11 +1518,11 @@ Public Class Form1
 
         ' Uses the same page offset as PresentPageData_save, so a page reads back exactly the
         ' bytes it stored.
-        compareVal = (CommentPageNo - 1) * 320 + 64
+        AdrNo = (CommentPageNo - 1) * 320 + 64
         For i = 0 To 19
             ' Each byte becomes one character through Chr, so the text box gets all 16 characters,
             ' including trailing space padding.
-            Comment_Buf_Work = CStr(Chr(EditData_buf(compareVal + 0))) & CStr(Chr(EditData_buf(compareVal + 1))) & CStr(Chr(EditData_buf(compareVal + 2))) & CStr(Chr(EditData_buf(compareVal + 3))) & CStr(Chr(EditData_buf(compareVal + 4))) & CStr(Chr(EditData_buf(compareVal + 5))) & CStr(Chr(EditData_buf(compareVal + 6))) & CStr(Chr(EditData_buf(compareVal + 7))) & CStr(Chr(EditData_buf(compareVal + 8))) & CStr(Chr(EditData_buf(compareVal + 9))) & CStr(Chr(EditData_buf(compareVal + 10))) & CStr(Chr(EditData_buf(compareVal + 11))) & CStr(Chr(EditData_buf(compareVal + 12))) & CStr(Chr(EditData_buf(compareVal + 13))) & CStr(Chr(EditData_buf(compareVal + 14))) & CStr(Chr(EditData_buf(compareVal + 15)))
+            Comment_Buf_Work = CStr(Chr(EditData_buf(AdrNo + 0))) & CStr(Chr(EditData_buf(AdrNo + 1))) & CStr(Chr(EditData_buf(AdrNo + 2))) & CStr(Chr(EditData_buf(AdrNo + 3))) & CStr(Chr(EditData_buf(AdrNo + 4))) & CStr(Chr(EditData_buf(AdrNo + 5))) & CStr(Chr(EditData_buf(AdrNo + 6))) & CStr(Chr(EditData_buf(AdrNo + 7))) & CStr(Chr(EditData_buf(AdrNo + 8))) & CStr(Chr(EditData_buf(AdrNo + 9))) & CStr(Chr(EditData_buf(AdrNo + 10))) & CStr(Chr(EditData_buf(AdrNo + 11))) & CStr(Chr(EditData_buf(AdrNo + 12))) & CStr(Chr(EditData_buf(AdrNo + 13))) & CStr(Chr(EditData_buf(AdrNo + 14))) & CStr(Chr(EditData_buf(AdrNo + 15)))
             If i = 0 Then
                 TextBox1.Text = Comment_Buf_Work
             End If
@@ -1583,7 +1583,7 @@ Public Class Form1
             If i = 19 Then
                 TextBox20.Text = Comment_Buf_Work
             End If
-            compareVal = compareVal + 16
+            AdrNo = AdrNo + 16
         Next
 
     End Sub
