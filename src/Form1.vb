@@ -76,7 +76,6 @@ Public Class Form1
             Do
                 strs = sr.ReadLine
                 If strs IsNot Nothing Then
-                    dat(i) = ""
                     dat(i) = strs
                     i = i + 1
                 End If
@@ -218,11 +217,8 @@ Public Class Form1
 
     Private Sub FileJoin()
 
-        Dim Result As DialogResult
-        Dim outData(0) As Byte
-
         If ComPort = -1 Then
-            Result = MessageBox.Show("COMポートを設定してください。", "接続", MessageBoxButtons.OK)
+            MessageBox.Show("COMポートを設定してください。", "接続", MessageBoxButtons.OK)
             Exit Sub
         End If
 
@@ -1522,7 +1518,7 @@ Public Class Form1
         For i = 0 To 19
             ' Each byte becomes one character through Chr, so the text box gets all 16 characters,
             ' including trailing space padding.
-            Comment_Buf_Work = CStr(Chr(EditData_buf(AdrNo + 0))) & CStr(Chr(EditData_buf(AdrNo + 1))) & CStr(Chr(EditData_buf(AdrNo + 2))) & CStr(Chr(EditData_buf(AdrNo + 3))) & CStr(Chr(EditData_buf(AdrNo + 4))) & CStr(Chr(EditData_buf(AdrNo + 5))) & CStr(Chr(EditData_buf(AdrNo + 6))) & CStr(Chr(EditData_buf(AdrNo + 7))) & CStr(Chr(EditData_buf(AdrNo + 8))) & CStr(Chr(EditData_buf(AdrNo + 9))) & CStr(Chr(EditData_buf(AdrNo + 10))) & CStr(Chr(EditData_buf(AdrNo + 11))) & CStr(Chr(EditData_buf(AdrNo + 12))) & CStr(Chr(EditData_buf(AdrNo + 13))) & CStr(Chr(EditData_buf(AdrNo + 14))) & CStr(Chr(EditData_buf(AdrNo + 15)))
+            Comment_Buf_Work = Chr(EditData_buf(AdrNo + 0)) & Chr(EditData_buf(AdrNo + 1)) & Chr(EditData_buf(AdrNo + 2)) & Chr(EditData_buf(AdrNo + 3)) & Chr(EditData_buf(AdrNo + 4)) & Chr(EditData_buf(AdrNo + 5)) & Chr(EditData_buf(AdrNo + 6)) & Chr(EditData_buf(AdrNo + 7)) & Chr(EditData_buf(AdrNo + 8)) & Chr(EditData_buf(AdrNo + 9)) & Chr(EditData_buf(AdrNo + 10)) & Chr(EditData_buf(AdrNo + 11)) & Chr(EditData_buf(AdrNo + 12)) & Chr(EditData_buf(AdrNo + 13)) & Chr(EditData_buf(AdrNo + 14)) & Chr(EditData_buf(AdrNo + 15))
             If i = 0 Then
                 TextBox1.Text = Comment_Buf_Work
             End If
