@@ -20,10 +20,17 @@ Public Class App
         If datLines IsNot Nothing Then File.WriteAllLines(DatFile, datLines)
         ui = New Thread(Sub() IRREMO_VB.My.MyApplication.Main(New String() {}))
         ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
         ui.CurrentCulture = New Globalization.CultureInfo("ja-JP")
         ui.Start()
-        Main = WaitFor(Function() Application.OpenForms.OfType(Of IRREMO_VB.Form1)().FirstOrDefault(Function(f) f.Visible AndAlso f.Text <> "IRREMO"))
+        Main = WaitFor(Function() Application.OpenForms.OfType(Of IRREMO_VB.Form1)().FirstOrDefault(AddressOf Shown))
     End Sub
+
+    ' Mono makes a form visible before its Load has run and runs invoked calls meanwhile, so a form
+    ' counts as open once it has raised Shown.
+    Public Shared Function Shown(ByVal f As Form) As Boolean
+        Return f.Visible AndAlso CBool(GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
 
     Public Shared Function WaitFor(Of T)(ByVal found As Func(Of T), Optional ByVal seconds As Integer = 20) As T
         Dim limit As Date = Date.Now.AddSeconds(seconds)
@@ -55,12 +62,12 @@ Public Class App
     End Sub
 
     Public Function Dialog(Of T As Form)() As T
-        Return WaitFor(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible))
+        Return WaitFor(Function() Application.OpenForms.OfType(Of T)().FirstOrDefault(AddressOf Shown))
     End Function
 
     ' The open message box, if any; Text gives its text and Answer closes it with a button's result.
     Public Shared Function OpenMessage() As Form
-        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso Shown(f))
     End Function
 
     Public Function Message() As Form
@@ -89,7 +96,7 @@ Public Class App
         Click(item)
         Dim box As ComboBox = Field(dialog, "fileNameComboBox")
         Dim button As Button = Field(dialog, "openSaveButton")
-        WaitFor(Function() box.Visible)
+        WaitFor(Function() Shown(box.FindForm()))
         box.BeginInvoke(New Action(Sub()
                                        box.Text = path
                                        button.PerformClick()
@@ -101,15 +108,16 @@ Public Class App
         Return GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
     End Function
 
-    ' Closes the main window, answering Yes if it asks about unsaved edits, and waits for the end.
+    ' Closes the main window, answering Yes if it asks about unsaved edits, and waits until it is
+    ' gone. Mono's message loop at times outlives its closed main window, so the thread may stay.
     Public Sub Dispose() Implements IDisposable.Dispose
         Main.BeginInvoke(New Action(Sub() Main.Close()))
         Dim limit As Date = Date.Now.AddSeconds(20)
-        Do Until ui.Join(50) OrElse Date.Now > limit
+        Do Until ui.Join(50) OrElse Main.IsDisposed OrElse Date.Now > limit
             Dim box As Form = OpenMessage()
             If box IsNot Nothing Then Answer(box, DialogResult.Yes)
         Loop
-        If ui.IsAlive Then Throw New TimeoutException("The program did not close.")
+        If ui.IsAlive AndAlso Not Main.IsDisposed Then Throw New TimeoutException("The program did not close.")
     End Sub
 
 End Class
