@@ -497,15 +497,10 @@ Public Class Form1
             Exit Sub
         End If
 
-        ' A file that cannot be written, such as one marked read-only, is left as it is and the
-        ' edits stay unsaved.
-        Dim fsSave As FileStream
-        Try
-            fsSave = [File].Open(currentFileName, FileMode.Create)
-        Catch ex As Exception
-            MessageBox.Show("ファイルが保存できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Dim fsSave As FileStream = FileSave_Create(currentFileName)
+        If fsSave Is Nothing Then
             Exit Sub
-        End Try
+        End If
 
         Using bw As New BinaryWriter(fsSave)
             Try
@@ -569,13 +564,10 @@ Public Class Form1
                 Exit Sub
             End If
 
-            Dim fsSave As FileStream
-            Try
-                fsSave = [File].Open(SaveFileDialog1.FileName, FileMode.Create)
-            Catch ex As Exception
-                MessageBox.Show("ファイルが保存できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Dim fsSave As FileStream = FileSave_Create(SaveFileDialog1.FileName)
+            If fsSave Is Nothing Then
                 Exit Sub
-            End Try
+            End If
 
             Using bw As New BinaryWriter(fsSave)
                 Try
@@ -608,6 +600,19 @@ Public Class Form1
         End If
 
     End Sub
+
+    Private Function FileSave_Create(ByVal saveFileName As String) As FileStream
+
+        ' A file that cannot be written, such as one marked read-only, is left as it is. The
+        ' caller gets Nothing and the edits stay unsaved.
+        Try
+            Return [File].Open(saveFileName, FileMode.Create)
+        Catch ex As Exception
+            MessageBox.Show("ファイルが保存できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return Nothing
+        End Try
+
+    End Function
 
     Private Sub FileSave_WriteSub()
 
